@@ -54,7 +54,7 @@ Public Class cls_DGV
                 If myFileName = "" Then Continue For
 
                 Using bmp As Bitmap = Image.FromFile(myFileName)
-                    .pct_Picture.Image = bmp
+                    .pct_Picture.Image = New Bitmap(bmp)
                     .pct_Picture.Refresh()
 
                     .dgv_File.Rows.Add()

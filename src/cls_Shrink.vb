@@ -142,7 +142,7 @@ Public Class cls_Shrink
     ' 保存先フォルダ有無を確認して作成
     Private Function fnc_DoSave(filePath As String) As Boolean
         ' The folder is created even when the output file then turns out to exist.
-        SaveFolder = System.IO.Path.GetDirectoryName(filePath) & "\TelreNix"
+        SaveFolder = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(filePath), "TelreNix")
 
         ' 縮小結果 保存用フォルダがなければ作成
         If System.IO.Directory.Exists(SaveFolder) = False Then
@@ -161,7 +161,7 @@ Public Class cls_Shrink
         myName = myName.Replace(myExt, "")
 
         ' 保存するファイルのパス（ファイル名も含む）
-        SaveFilePath = SaveFolder & "\" & myName & "_" & Shrink_W & "x" & Shrink_H & myExt
+        SaveFilePath = System.IO.Path.Combine(SaveFolder, myName & "_" & Shrink_W & "x" & Shrink_H & myExt)
 
         ' 保存するファイル　が既に存在している場合
         If System.IO.File.Exists(SaveFilePath) Then
@@ -210,7 +210,7 @@ Public Class cls_Shrink
         myG.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
         myG.DrawImage(img, 0, 0, Shrink_W, Shrink_H)
 
-        frm_Main.pct_Picture.Image = myCanvas
+        frm_Main.pct_Picture.Image = New Bitmap(myCanvas)
         ' Lets the preview repaint while the batch loop runs.
         Application.DoEvents()
 

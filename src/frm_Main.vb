@@ -85,8 +85,6 @@ Public Class frm_Main
 
     '-- すべてを縮小ボタン
     Private Sub btn_Shrink_Click(sender As Object, e As EventArgs) Handles btn_Shrink.Click
-        ' Blocks the preview reload in dgv_File_SelectionChanged while rows are shrunk one by one.
-        IgnoreEvent = True
         ' Keystrokes are limited to digits and MaxLength is 4, so the text can still be anything
         ' from 0 to 9999; this check enforces 400 to 2048.
         If CInt(cmb_Size.Text) < cnst_PixelMin OrElse CInt(cmb_Size.Text) > cnst_PixelMax Then
@@ -98,6 +96,8 @@ Public Class frm_Main
             Exit Sub
         End If
 
+        ' Blocks the preview reload in dgv_File_SelectionChanged while rows are shrunk one by one.
+        IgnoreEvent = True
         cls_Shrink.ShrinkedCnt = 0
         For i = 0 To dgv_File.Rows.Count - 1
             If dgv_File(0, i).Value = True Then
@@ -172,12 +172,10 @@ Public Class frm_Main
         Dim strExt As String
         Dim cntr As Integer
         strDrags = e.Data.GetData(DataFormats.FileDrop)
-        ' For a folder drop this is the folder's parent, not the folder itself: dropping
-        ' C:\Photos\Trip gives C:\Photos.
-        DD_FolderPath = Path.GetDirectoryName(strDrags(0))
         DD_fsType = fnc_FileSystemType(strDrags)
         Select Case DD_fsType
             Case "Folder"
+                DD_FolderPath = strDrags(0)
                 ' TopDirectoryOnly means images in subfolders are not picked up.
                 Dim Files As String() = Directory.GetFiles(strDrags(0), "*", SearchOption.TopDirectoryOnly)
                 cntr = 0
