@@ -9,8 +9,7 @@ Public Class CoffeeWareTests
         Dim shown As Integer = 0
         cls_UI.prc_Run(Sub(ui)
                            Thread.CurrentThread.CurrentCulture = New CultureInfo(culture)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            ui.prc_OnShown(Of frm_CoffeeWare)(dialog)
                            ui.prc_OnShown(Of frm_BankInfo)(Sub(f)
                                                                shown += 1

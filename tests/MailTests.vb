@@ -21,8 +21,7 @@ Public Class MailTests
     Public Sub Contact_form_sends_the_mail_to_support()
         Dim marker As String = Guid.NewGuid.ToString
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            ui.prc_OnShown(Of frm_SendMail)(Sub(f)
                                                                prc_Fill(f, "山田", "taro@example.jp", "taro", "example.jp", marker)
                                                                f.btn_Send.PerformClick()
@@ -43,8 +42,7 @@ Public Class MailTests
     Public Sub Contact_form_checks_stop_the_send_with_their_message()
         Dim before As Integer = fnc_MailCount()
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            ui.prc_OnShown(Of frm_SendMail)(Sub(f)
                                                                prc_Fill(f, "", "taro@example.jp", "taro", "example.jp", "memo")
                                                                f.btn_Send.PerformClick()
@@ -65,8 +63,7 @@ Public Class MailTests
     Private Shared Sub prc_Donor(ByVal body As Action(Of cls_UI, frm_BankInfo))
         cls_UI.prc_Run(Sub(ui)
                            Thread.CurrentThread.CurrentCulture = New CultureInfo("ja-JP")
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            ui.prc_OnShown(Of frm_CoffeeWare)(Sub(f) f.btn_Display_Bank.PerformClick())
                            ui.prc_OnShown(Of frm_BankInfo)(Sub(f) body(ui, f))
                            frm.btn_CoffeeWare.PerformClick()

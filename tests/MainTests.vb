@@ -6,8 +6,7 @@ Public Class MainTests
     <Fact>
     Public Sub Start_shows_title_guide_and_size_range()
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            Dim ver As String = FileVersionInfo.GetVersionInfo(GetType(frm_Main).Assembly.Location).ProductVersion
                            Assert.Equal("Alnovex ShrinkBox  (ver. " & ver & ")", frm.Text)
                            Assert.StartsWith("① 縮小サイズ（長辺）を指定します。", frm.txt_Msg_Bottom.Text)
@@ -18,8 +17,7 @@ Public Class MainTests
     <Fact>
     Public Sub Settings_are_saved_on_closing_and_restored_at_the_next_start()
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            frm.cmb_Size.Text = "960"
                            frm.rbt_Shrink_Auto.Checked = True
                            frm.Location = New Point(123, 45)
@@ -27,8 +25,7 @@ Public Class MainTests
                        End Sub)
         MySettings.Default.Reload()
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            Assert.Equal("960", frm.cmb_Size.Text)
                            Assert.True(frm.rbt_Shrink_Auto.Checked)
                            Assert.Equal(New Point(123, 45), frm.Location)
@@ -48,8 +45,7 @@ Public Class MainTests
         File.WriteAllText(note, "not an image")
         cls_UI.fnc_Image(Directory.CreateDirectory(Path.Combine(dir, "sub")).FullName, "c.gif", 10, 10)
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            frm.rbt_Shrink_Manual.Checked = True
                            cls_UI.prc_Drop(frm, a, note, b)
                            Assert.Equal({"a.png|500|300", "b.BMP|40|30"}, fnc_Rows(frm))
@@ -69,8 +65,7 @@ Public Class MainTests
     Public Sub Drag_icon_follows_the_pointer_and_leaving_or_escape_resets_it()
         Dim a = cls_UI.fnc_Image(cls_UI.fnc_Folder(), "a.png", 50, 50)
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, {a}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
                            cls_UI.prc_Raise(frm, "OnDragEnter", e)
                            Assert.True(frm.pct_DD.Visible)
@@ -94,8 +89,7 @@ Public Class MainTests
         Dim jpg = cls_UI.fnc_Image(dir, "exif6.jpg")
         Dim png = cls_UI.fnc_Image(dir, "a.png", 500, 300)
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            cls_UI.prc_Drop(frm, png, jpg)
                            frm.dgv_File.CurrentCell = frm.dgv_File(1, 1)
                            Assert.Equal(New Size(600, 800), frm.pct_Picture.Image.Size)
@@ -109,8 +103,7 @@ Public Class MainTests
         Dim dir As String = cls_UI.fnc_Folder()
         Dim files = {cls_UI.fnc_Image(dir, "a.png", 50, 50), cls_UI.fnc_Image(dir, "b.png", 50, 50)}
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            frm.rbt_Shrink_Manual.Checked = True
                            cls_UI.prc_Drop(frm, files)
                            Dim handled = {"7"c, ChrW(8), "x"c}.Select(Function(c)
@@ -137,8 +130,7 @@ Public Class MainTests
     Public Sub Help_and_home_page_buttons_hand_their_pages_to_Process_Start()
         ' Mono's Process.Start cannot open a URL here, so each click is followed to it.
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            For Each btn In {frm.btn_Help, frm.btn_Bravelor}
                                Dim ex = Assert.Throws(Of ComponentModel.Win32Exception)(Sub() btn.PerformClick())
                                Assert.Contains("Process.Start (System.String fileName)", ex.StackTrace)

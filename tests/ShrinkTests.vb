@@ -11,8 +11,7 @@ Public Class ShrinkTests
                      cls_UI.fnc_Image(dir, "exif6.jpg"), cls_UI.fnc_Image(dir, "small.bmp", 400, 300),
                      cls_UI.fnc_Image(dir, "left.tif", 800, 800)}
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            frm.rbt_Shrink_Manual.Checked = True
                            frm.cmb_Size.Text = "400"
                            cls_UI.prc_Drop(frm, files)
@@ -54,8 +53,7 @@ Public Class ShrinkTests
         Dim dir As String = cls_UI.fnc_Folder()
         Dim files = {cls_UI.fnc_Image(dir, "a.png", 900, 600), cls_UI.fnc_Image(dir, "b.png", 500, 300)}
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            frm.rbt_Shrink_Manual.Checked = True
                            cls_UI.prc_Drop(frm, files)
                            frm.dgv_File.CurrentCell = frm.dgv_File(1, 1)
@@ -81,8 +79,7 @@ Public Class ShrinkTests
         cls_UI.fnc_Image(dir, "a.png", 800, 600)
         Dim b = cls_UI.fnc_Image(dir, "b.jpg", 600, 900)
         cls_UI.prc_Run(Sub(ui)
-                           Dim frm = MyProject.Forms.frm_Main
-                           frm.Show()
+                           Dim frm = cls_UI.fnc_Main()
                            frm.rbt_Shrink_Auto.Checked = True
                            frm.cmb_Size.Text = "480"
                            ui.Answer = DialogResult.No

@@ -44,6 +44,12 @@ Public Class cls_UI
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    ''' <summary>The main window as the program starts it: the default instance frm_Main, shown.</summary>
+    Public Shared Function fnc_Main() As frm_Main
+        MyProject.Forms.frm_Main.Show()
+        Return MyProject.Forms.frm_Main
+    End Function
+
     ''' <summary>Runs act on each form of type T each time it is shown; a failure in it closes the form and fails the test.</summary>
     Public Sub prc_OnShown(Of T As Form)(ByVal act As Action(Of T))
         Steps(GetType(T)) = Sub(f)
