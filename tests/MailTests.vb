@@ -1,13 +1,8 @@
 Imports System.Globalization
-Imports System.IO
 Imports System.Threading
 
 ''' <summary>Jobs 9 and 11: the contact mail and the donor notice, sent to the stand-in mail server.</summary>
 Public Class MailTests
-
-    Private Shared Function fnc_MailCount() As Integer
-        Return Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("TELRENIX_STUBS"), "Maildir", "new")).Length
-    End Function
 
     Private Shared Sub prc_Fill(ByVal f As frm_SendMail, ByVal name As String, ByVal address As String, ByVal local As String, ByVal domain As String, ByVal memo As String)
         f.txt_UserName.Text = name
@@ -40,7 +35,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub Contact_form_checks_stop_the_send_with_their_message()
-        Dim before As Integer = fnc_MailCount()
+        Dim before As Integer = cls_UI.fnc_Received().Length
         cls_UI.prc_Run(Sub(ui)
                            Dim frm = cls_UI.fnc_Main()
                            ui.prc_OnShown(Of frm_SendMail)(Sub(f)
@@ -57,7 +52,7 @@ Public Class MailTests
                                          "メールアドレスが不一致です。" & vbCr & "同じ内容を入力してください。",
                                          "有効なメールアドレスではありません。" & vbCr & "入力された内容を見直してください。"}, ui.Messages)
                        End Sub)
-        Assert.Equal(before, fnc_MailCount())
+        Assert.Equal(before, cls_UI.fnc_Received().Length)
     End Sub
 
     Private Shared Sub prc_Donor(ByVal body As Action(Of cls_UI, frm_BankInfo))
@@ -93,7 +88,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub Donor_checks_stop_the_send_with_their_message()
-        Dim before As Integer = fnc_MailCount()
+        Dim before As Integer = cls_UI.fnc_Received().Length
         prc_Donor(Sub(ui, f)
                       For Each entry In {({"", "hanako", "example.org"}), ({"佐藤", "ha", "example.org"}),
                                          ({"佐藤", "hanako.", "example.org"}), ({"佐藤", "hanako", New String("a"c, 64) & ".org"})}
@@ -109,7 +104,7 @@ Public Class MailTests
                       f.Close()
                       MyProject.Forms.frm_CoffeeWare.Close()
                   End Sub)
-        Assert.Equal(before, fnc_MailCount())
+        Assert.Equal(before, cls_UI.fnc_Received().Length)
     End Sub
 
 End Class

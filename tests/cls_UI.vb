@@ -132,9 +132,14 @@ Public Class cls_UI
         Return False
     End Function
 
+    ''' <summary>The files of the mail that the stand-in mail server has received.</summary>
+    Public Shared Function fnc_Received() As String()
+        Return Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("TELRENIX_STUBS"), "Maildir", "new"))
+    End Function
+
     ''' <summary>The mail received by the stand-in mail server that holds marker, its headers and body decoded.</summary>
     Public Shared Function fnc_Mail(ByVal marker As String) As String
-        For Each file In Directory.GetFiles(Path.Combine(Environment.GetEnvironmentVariable("TELRENIX_STUBS"), "Maildir", "new"))
+        For Each file In fnc_Received()
             Dim parts As String() = IO.File.ReadAllText(file).Split({vbLf & vbLf}, 2, StringSplitOptions.None)
             Dim head As String = Text.RegularExpressions.Regex.Replace(parts(0).Replace(vbLf & " ", ""), "=\?utf-8\?([BQ])\?(.*?)\?=",
                 Function(m) If(m.Groups(1).Value.ToUpper = "B", Text.Encoding.UTF8.GetString(Convert.FromBase64String(m.Groups(2).Value)),
