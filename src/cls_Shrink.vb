@@ -48,6 +48,8 @@ Public Class cls_Shrink
         Dim Rotated_IMG As Bitmap = Nothing
 
         Dim RotateRequired As Boolean
+        ' An image with no Orientation tag leaves none in its row, whatever the image before had.
+        frm_Main.Exif_Orientation = Nothing
 
         ' Jpeg形式の画像のみ、Exif Orientation チェックを行う
         Select Case myExt
@@ -60,9 +62,9 @@ Public Class cls_Shrink
                     Else
                         .Exif_Orientation = .Exif_Rdr(cls_Exif_Lib.PropertyTagId.Orientation).ToString
 
-                        ' Values 1 to 4 are left as they are. Only 5 to 8, which all involve a
-                        ' quarter turn, are rotated.
-                        If CInt(.Exif_Orientation) < 5 Then
+                        ' Value 1 is left as it is; 2 to 8 are flipped or turned, and 5 to 8, which
+                        ' all involve a quarter turn, also swap the sides.
+                        If CInt(.Exif_Orientation) < 2 Then
                             '  画像は回転する必要なし
                             RotateRequired = False
                         Else
@@ -71,10 +73,16 @@ Public Class cls_Shrink
                             Rotated_IMG = fnc_RotateFlip(Original_IMG, .Exif_Orientation)
                             ' A quarter turn swaps the axes. 4000x3000 tagged 6 at size 1000 gives
                             ' 1000x750, drawn as 750x1000. SaveFilePath was built before this
-                            ' swap, so its name keeps 1000x750.
-                            Dim tmp As Integer = Shrink_W
-                            Shrink_W = Shrink_H
-                            Shrink_H = tmp
+                            ' swap, so it is built again with 750x1000, and an existing copy skipped.
+                            If CInt(.Exif_Orientation) > 4 Then
+                                Dim tmp As Integer = Shrink_W
+                                Shrink_W = Shrink_H
+                                Shrink_H = tmp
+                                If fnc_DoSave(myFilePath) = False Then
+                                    Original_IMG.Dispose()
+                                    Exit Sub
+                                End If
+                            End If
 
                         End If
                     End If
@@ -156,9 +164,8 @@ Public Class cls_Shrink
         myName = System.IO.Path.GetFileName(filePath)
         myExt = System.IO.Path.GetExtension(myName)
 
-        ' Replace removes every match of the extension text. "photo.jpg" gives "photo", which is
-        ' saved as "photo_1000x750.jpg".
-        myName = myName.Replace(myExt, "")
+        ' "photo.jpg" gives "photo", which is saved as "photo_1000x750.jpg".
+        myName = System.IO.Path.GetFileNameWithoutExtension(myName)
 
         ' 保存するファイルのパス（ファイル名も含む）
         SaveFilePath = System.IO.Path.Combine(SaveFolder, myName & "_" & Shrink_W & "x" & Shrink_H & myExt)

@@ -164,7 +164,7 @@ Public Class frm_CoffeeWare
     ''' ----------------------------------------------------------------------------------------------------
     Private Sub btn_Display_Bank_MouseLeave(sender As Object, e As EventArgs) Handles btn_Display_Bank.MouseLeave
 
-        Me.btn_Display_Bank.BackColor = Color.Transparent
+        Me.btn_Display_Bank.BackColor = Color.Aquamarine
 
     End Sub
 #End Region

@@ -62,8 +62,8 @@ Public Class frm_Main
 
     Private Sub frm_Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         My.Settings.frm_Main_Location = Me.Location
-        ' CInt throws if the box is empty when the form closes.
-        My.Settings.Shrink_Size = CInt(cmb_Size.Text)
+        ' An empty box is kept as 0, which the next start reads as unset.
+        My.Settings.Shrink_Size = Val(cmb_Size.Text)
         If rbt_Shrink_Auto.Checked Then
             My.Settings.Shrink_Method = "Auto"
         Else
@@ -86,8 +86,8 @@ Public Class frm_Main
     '-- すべてを縮小ボタン
     Private Sub btn_Shrink_Click(sender As Object, e As EventArgs) Handles btn_Shrink.Click
         ' Keystrokes are limited to digits and MaxLength is 4, so the text can still be anything
-        ' from 0 to 9999; this check enforces 400 to 2048.
-        If CInt(cmb_Size.Text) < cnst_PixelMin OrElse CInt(cmb_Size.Text) > cnst_PixelMax Then
+        ' from 0 to 9999, or empty (0); this check enforces 400 to 2048.
+        If Val(cmb_Size.Text) < cnst_PixelMin OrElse Val(cmb_Size.Text) > cnst_PixelMax Then
             MsgBox("縮小サイズは " & cnst_PixelMin & " ～ " & cnst_PixelMax & " の範囲にしてください。")
             Exit Sub
         End If
@@ -198,13 +198,18 @@ Public Class frm_Main
                 For cntr = 0 To strDrags.Count - 1
                     strExt = Path.GetExtension(strDrags(cntr))
                     If fnc_Acceptable_Image(strExt) Then
-                        ReDim Preserve Ary_DD_FileName(cntr)
-                        Ary_DD_FileName(cntr) = strDrags(cntr)
+                        ReDim Preserve Ary_DD_FileName(ImageCnt)
+                        Ary_DD_FileName(ImageCnt) = strDrags(cntr)
                         ImageCnt += 1
                     End If
                 Next
                 pct_DD.Visible = True
-                pct_DD.Image = Image.FromFile(strDrags(0))
+                ' The first image is shown as a copy, so that its file is not kept locked.
+                If ImageCnt > 0 Then
+                    Using img As Image = Image.FromFile(Ary_DD_FileName(0))
+                        pct_DD.Image = New Bitmap(img)
+                    End Using
+                End If
                 pct_DD.BringToFront()
             Case Else
                 pct_DD.Visible = False
@@ -248,6 +253,11 @@ Public Class frm_Main
 
         ' Auto mode shrinks every row, whether or not its box is ticked.
         If rbt_Shrink_Auto.Checked Then  '自動 縮小
+            ' The size is checked here as the shrink button checks it.
+            If Val(cmb_Size.Text) < cnst_PixelMin OrElse Val(cmb_Size.Text) > cnst_PixelMax Then
+                MsgBox("縮小サイズは " & cnst_PixelMin & " ～ " & cnst_PixelMax & " の範囲にしてください。")
+                Exit Sub
+            End If
             cls_Shrink.ShrinkedCnt = 0
             Dim k As Integer
             For k = 0 To dgv_File.Rows.Count - 1
@@ -300,6 +310,8 @@ Public Class frm_Main
     ''' and a folder drop scans only that first folder.
     ''' </summary>
     Private Function fnc_FileSystemType(ByVal drags As String()) As String
+        ' Text or another item that is no file gives no file list.
+        If drags Is Nothing Then Return "None"
         If File.Exists(drags(0)) Then
             Return "File"
         ElseIf Directory.Exists(drags(0)) Then
@@ -337,6 +349,8 @@ Public Class frm_Main
         Dim strExt As String = Path.GetExtension(strFullPath).ToLower
         ' GDI+ keeps the file open while the returned Bitmap is alive.
         Dim jpegImage As Bitmap = Bitmap.FromFile(strFullPath)
+        ' The previous preview is released, with the file it keeps open.
+        If pct_Picture.Image IsNot Nothing Then pct_Picture.Image.Dispose()
 
         If strExt = ".jpg" OrElse strExt = ".jpeg" Then
             Exif_Rdr = New ExifReader(jpegImage)
@@ -401,7 +415,7 @@ Public Class frm_Main
                 dgv_File(0, k).Value = True
             Next
         Else
-            rbt_Deselect_All.Checked = False
+            rbt_Deselect_All.Checked = True
             For k = 0 To dgv_File.Rows.Count - 1
                 dgv_File(0, k).Value = False
             Next

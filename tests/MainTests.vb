@@ -30,10 +30,13 @@ Public Class MainTests
                            Assert.True(frm.rbt_Shrink_Auto.Checked)
                            Assert.Equal(New Point(123, 45), frm.Location)
                            frm.rbt_Shrink_Manual.Checked = True
+                           ' An empty size box is kept as 0, which the next start reads as 400.
+                           frm.cmb_Size.Text = ""
                            frm.Close()
                        End Sub)
         MySettings.Default.Reload()
         Assert.Equal("Manual", MySettings.Default.Shrink_Method)
+        Assert.Equal(0, MySettings.Default.Shrink_Size)
     End Sub
 
     <Fact>
@@ -50,6 +53,9 @@ Public Class MainTests
                            cls_UI.prc_Drop(frm, a, note, b)
                            Assert.Equal({"a.png|500|300", "b.BMP|40|30"}, fnc_Rows(frm))
                            Assert.Equal("2 個のファイルを読み込みました。", frm.txt_Msg_Top.Text)
+                           ' A non-image first, and fewer files than before: only the image is listed.
+                           cls_UI.prc_Drop(frm, note, b)
+                           Assert.Equal({"b.BMP|40|30"}, fnc_Rows(frm))
 
                            cls_UI.prc_Drop(frm, dir)
                            Assert.Equal({"a.png|500|300", "b.BMP|40|30"}, fnc_Rows(frm).OrderBy(Function(r) r))
@@ -80,6 +86,12 @@ Public Class MainTests
                            cls_UI.prc_Raise(frm, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Escape))
                            Assert.False(frm.pct_DD.Visible)
                            Assert.StartsWith("① 縮小サイズ", frm.txt_Msg_Bottom.Text)
+
+                           ' Dragged text is no file: no icon and no drop.
+                           e = New DragEventArgs(New DataObject(DataFormats.Text, "text"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+                           cls_UI.prc_Raise(frm, "OnDragEnter", e)
+                           Assert.False(frm.pct_DD.Visible)
+                           Assert.Equal(DragDropEffects.None, e.Effect)
                        End Sub)
     End Sub
 

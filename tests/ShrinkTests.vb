@@ -8,29 +8,33 @@ Public Class ShrinkTests
         Dim dir As String = cls_UI.fnc_Folder()
         Dim out As String = Path.Combine(dir, "TelreNix")
         Dim files = {cls_UI.fnc_Image(dir, "wide.png", 1000, 500), cls_UI.fnc_Image(dir, "tall.gif", 300, 900),
-                     cls_UI.fnc_Image(dir, "exif6.jpg"), cls_UI.fnc_Image(dir, "small.bmp", 400, 300),
+                     cls_UI.fnc_Image(dir, "exif6.jpg"), cls_UI.fnc_Image(dir, "exif3.jpg"), cls_UI.fnc_Image(dir, "small.bmp", 400, 300),
                      cls_UI.fnc_Image(dir, "left.tif", 800, 800)}
         cls_UI.prc_Run(Sub(ui)
                            Dim frm = cls_UI.fnc_Main()
                            frm.rbt_Shrink_Manual.Checked = True
                            frm.cmb_Size.Text = "400"
                            cls_UI.prc_Drop(frm, files)
-                           For i = 0 To 3
+                           For i = 0 To 4
                                frm.dgv_File(0, i).Value = True
                            Next
                            frm.btn_Shrink.PerformClick()
 
-                           Assert.Equal({"3 個の画像を縮小・保存しました。" & vbCr & "保存フォルダーを開きますか？"}, ui.Messages)
-                           Assert.Equal("3 個の画像を縮小・保存しました。", frm.txt_Msg_Top.Text)
+                           Assert.Equal({"4 個の画像を縮小・保存しました。" & vbCr & "保存フォルダーを開きますか？"}, ui.Messages)
+                           Assert.Equal("4 個の画像を縮小・保存しました。", frm.txt_Msg_Top.Text)
                            Assert.True(cls_UI.fnc_Opened("EXPLORER.EXE " & out))
-                           Assert.Equal({"wide_400x200.png|400|200", "tall_133x400.gif|133|400", "exif6_400x300.jpg|300|400",
-                                         "small.bmp|400|300", "left.tif|800|800"}, MainTests.fnc_Rows(frm))
+                           Assert.Equal({"wide_400x200.png|400|200", "tall_133x400.gif|133|400", "exif6_300x400.jpg|300|400",
+                                         "exif3_400x300.jpg|400|300", "small.bmp|400|300", "left.tif|800|800"}, MainTests.fnc_Rows(frm))
                            Assert.Equal(Color.Red, frm.dgv_File(1, 0).Style.ForeColor)
-                           Assert.Equal({"exif6_400x300.jpg", "tall_133x400.gif", "wide_400x200.png"},
+                           Assert.Equal({"exif3_400x300.jpg", "exif6_300x400.jpg", "tall_133x400.gif", "wide_400x200.png"},
                                         Directory.GetFiles(out).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
-                           Using img = Image.FromFile(Path.Combine(out, "exif6_400x300.jpg"))
+                           Using img = Image.FromFile(Path.Combine(out, "exif6_300x400.jpg"))
                                Assert.Equal(New Size(300, 400), img.Size)
                                Assert.Equal(Imaging.ImageFormat.Jpeg.Guid, img.RawFormat.Guid)
+                           End Using
+                           ' Orientation 3 is turned half round: the blue right half comes to the left.
+                           Using img As New Bitmap(Path.Combine(out, "exif3_400x300.jpg"))
+                               Assert.True(img.GetPixel(20, 150).B > 200 AndAlso img.GetPixel(380, 150).R > 200)
                            End Using
                            Using img = Image.FromFile(Path.Combine(out, "tall_133x400.gif"))
                                Assert.Equal(Imaging.ImageFormat.Gif.Guid, img.RawFormat.Guid)
@@ -44,7 +48,7 @@ Public Class ShrinkTests
                            frm.btn_Shrink.PerformClick()
                            Assert.Equal("縮小した画像はありません", frm.txt_Msg_Top.Text)
                            Assert.Equal(Color.Red, frm.txt_Msg_Bottom.ForeColor)
-                           Assert.Equal(3, Directory.GetFiles(out).Length)
+                           Assert.Equal(4, Directory.GetFiles(out).Length)
                        End Sub)
     End Sub
 
@@ -59,17 +63,19 @@ Public Class ShrinkTests
                            frm.dgv_File.CurrentCell = frm.dgv_File(1, 1)
                            frm.btn_Shrink.PerformClick()
                            frm.dgv_File(0, 0).Value = True
-                           For Each size In {"399", "2049"}
+                           For Each size In {"", "399", "2049"}
                                frm.cmb_Size.Text = size
                                frm.btn_Shrink.PerformClick()
                            Next
-                           Assert.Equal({"縮小対象を選択してください。",
-                                         "縮小サイズは 400 ～ 2048 の範囲にしてください。",
-                                         "縮小サイズは 400 ～ 2048 の範囲にしてください。"}, ui.Messages)
-                           Assert.False(Directory.Exists(Path.Combine(dir, "TelreNix")))
                            ' The preview still follows the selection after the messages.
                            frm.dgv_File.CurrentCell = frm.dgv_File(1, 0)
                            Assert.Equal(New Size(900, 600), frm.pct_Picture.Image.Size)
+                           ' In auto mode the size is checked on the drop.
+                           frm.rbt_Shrink_Auto.Checked = True
+                           frm.cmb_Size.Text = ""
+                           cls_UI.prc_Drop(frm, files)
+                           Assert.Equal({"縮小対象を選択してください。"}.Concat(Enumerable.Repeat("縮小サイズは 400 ～ 2048 の範囲にしてください。", 4)), ui.Messages)
+                           Assert.False(Directory.Exists(Path.Combine(dir, "TelreNix")))
                        End Sub)
     End Sub
 

@@ -105,11 +105,12 @@ Public Class cls_UI
         Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "TelreNix-test-" & Guid.NewGuid.ToString("N"))).FullName
     End Function
 
-    ''' <summary>Saves a w x h image in the format its extension names, or copies data/exif6.jpg (800x600, EXIF Orientation 6).</summary>
+    ''' <summary>Saves a w x h image in the format its extension names, or copies data/name: exif6.jpg (800x600, EXIF
+    ''' Orientation 6) or exif3.jpg (800x600, left half red, right half blue, EXIF Orientation 3).</summary>
     Public Shared Function fnc_Image(ByVal folder As String, ByVal name As String, Optional ByVal w As Integer = 0, Optional ByVal h As Integer = 0) As String
         Dim file As String = Path.Combine(folder, name)
         If w = 0 Then
-            IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "exif6.jpg"), file)
+            IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name), file)
             Return file
         End If
         Using bmp As New Bitmap(w, h)
