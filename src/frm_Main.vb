@@ -348,23 +348,23 @@ Public Class frm_Main
         Dim strFullPath As String = dgv_File(4, RowIndex).Value
         Dim strExt As String = Path.GetExtension(strFullPath).ToLower
         ' GDI+ keeps the file open while the returned Bitmap is alive.
-        Dim jpegImage As Bitmap = Bitmap.FromFile(strFullPath)
+        Dim myImage As Bitmap = Bitmap.FromFile(strFullPath)
         ' The previous preview is released, with the file it keeps open.
         If pct_Picture.Image IsNot Nothing Then pct_Picture.Image.Dispose()
 
         If strExt = ".jpg" OrElse strExt = ".jpeg" Then
-            Exif_Rdr = New ExifReader(jpegImage)
+            Exif_Rdr = New ExifReader(myImage)
             ' JPEGs without an Orientation tag are shown as stored; with one, the tag value picks
             ' the rotation or flip.
             If IsNothing(Exif_Rdr(PropertyTagId.Orientation)) Then
                 '-- Exifがない
-                pct_Picture.Image = jpegImage
+                pct_Picture.Image = myImage
             Else
                 Exif_Orientation = Exif_Rdr(PropertyTagId.Orientation).ToString
-                pct_Picture.Image = cls_Shrink.fnc_RotateFlip(jpegImage, Exif_Orientation)
+                pct_Picture.Image = cls_Shrink.fnc_RotateFlip(myImage, Exif_Orientation)
             End If
         Else
-            pct_Picture.Image = jpegImage
+            pct_Picture.Image = myImage
         End If
     End Sub
 
