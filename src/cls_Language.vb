@@ -29,7 +29,7 @@ Public Class cls_Language
     Public Sub prc_Set_Language()
         ' A culture name like "ja-JP" is lowercased to match the case below. Only that exact
         ' culture selects Japanese, so the neutral "ja" and every other culture fall to English.
-        Dim myLanguage As String = Globalization.CultureInfo.CurrentCulture.Name.ToString.ToLower
+        Dim myLanguage As String = Globalization.CultureInfo.CurrentCulture.Name.ToLower
 
         Select Case myLanguage
             Case "ja-jp"

@@ -75,7 +75,7 @@ Public Class frm_Main
     Private Sub prc_DispVersion()
         ' The title shows the file's ProductVersion, not the assembly version.
         Dim Ver As FileVersionInfo = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
-        App_Version = Ver.ProductVersion.ToString
+        App_Version = Ver.ProductVersion
         Me.Text = App_Name & "  (ver. " & App_Version & ")"
     End Sub
 
@@ -178,14 +178,12 @@ Public Class frm_Main
                 DD_FolderPath = strDrags(0)
                 ' TopDirectoryOnly means images in subfolders are not picked up.
                 Dim Files As String() = Directory.GetFiles(strDrags(0), "*", SearchOption.TopDirectoryOnly)
-                cntr = 0
                 ImageCnt = 0
                 For x = 0 To Files.Length - 1
                     strExt = Path.GetExtension(Files(x))
                     If fnc_Acceptable_Image(strExt) Then
-                        ReDim Preserve Ary_DD_FileName(cntr)
-                        Ary_DD_FileName(cntr) = Files(x)
-                        cntr += 1
+                        ReDim Preserve Ary_DD_FileName(ImageCnt)
+                        Ary_DD_FileName(ImageCnt) = Files(x)
                         ImageCnt += 1
                     End If
                 Next
@@ -230,8 +228,7 @@ Public Class frm_Main
         e.Effect = DragDropEffects.Copy
         ' The cursor position is in screen coordinates, so it is converted to form coordinates
         ' before placing the icon under the pointer.
-        Dim p = Me.PointToClient(Cursor.Position)
-        pct_DD.Location = New Point(p.X, p.Y)
+        pct_DD.Location = Me.PointToClient(Cursor.Position)
     End Sub
 
     Private Sub frm_Main_DragDrop(sender As Object, e As DragEventArgs) Handles MyBase.DragDrop

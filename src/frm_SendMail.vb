@@ -148,12 +148,11 @@ Public Class frm_SendMail
             ' The local part is either quoted or starts and ends with a letter or digit with no
             ' two dots in a row. The domain is either a bracketed IPv4 literal or dotted labels
             ' ending in a 2 to 17 character top-level label. A match over 250 ms returns False.
-            Dim ret As Boolean = Regex.IsMatch(strIn,
+            Return Regex.IsMatch(strIn,
                    "^(?("")(""[^""]+?""@)|(([0-9a-z]((\.(?!\.))" &
                    "|[-!#\$%&'\*\+/=\?\^`\{\}\|~\w])*)(?<=[0-9a-z])@))" &
                    "(?(\[)(\[(\d{1,3}\.){3}\d{1,3}\])|(([0-9a-z][-\w]*[0-9a-z]*\.)+[a-z0-9]{2,17}))$",
                    RegexOptions.IgnoreCase, TimeSpan.FromMilliseconds(250))
-            Return ret
         Catch repEx As RegexMatchTimeoutException
             Return False
         End Try
