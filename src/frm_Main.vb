@@ -54,7 +54,7 @@ Public Class frm_Main
         End If
         ' An unset or zero size falls back to 400, the smallest preset.
         If My.Settings.Shrink_Size = Nothing Then
-            cmb_Size.Text = "400"
+            cmb_Size.Text = cnst_PixelMin.ToString
         Else
             cmb_Size.Text = My.Settings.Shrink_Size.ToString
         End If
